@@ -7,7 +7,7 @@ Namespace Windows.Forms
     Public Class CrystalReportViewer
         Inherits UserControl
 
-        Private ReadOnly reportText As New TextBox With {.Multiline = True, .ReadOnly = True, .WordWrap = False,
+        Private ReadOnly reportText As New TextBox With {.Multiline = True, .ReadOnly = True, .WordWrap = False, .TabStop = False,
                                                          .ScrollBars = ScrollBars.Both, .Dock = DockStyle.Fill}
 
         Private _reportSource As Object
