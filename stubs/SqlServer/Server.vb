@@ -65,9 +65,7 @@ Public Class Server
                 Try
                     Using command As New SqliteCommand(statement, Me.database)
                         For Each parameter As KeyValuePair(Of String, Object) In parameters
-                            If statement.IndexOf(parameter.Key, StringComparison.OrdinalIgnoreCase) >= 0 Then
-                                command.Parameters.Add(New SqliteParameter(parameter.Key, parameter.Value))
-                            End If
+                            command.Parameters.Add(New SqliteParameter(parameter.Key, parameter.Value))
                         Next
                         Using reader As SqliteDataReader = command.ExecuteReader()
                             If reader.FieldCount > 0 Then
