@@ -124,11 +124,12 @@ Friend Class TdsSession
     ''' <summary>VERSION, ENCRYPTION (not supported), INSTOPT and MARS (off).</summary>
     Private Shared Function PreLoginReply() As MemoryStream
         Dim reply As New MemoryStream()
+        Dim tokens As Byte() = {0, 1, 2, 4}
         Dim options As Byte()() = {New Byte() {15, 0, 7, &HD0, 0, 0}, New Byte() {2}, New Byte() {0}, New Byte() {0}}
         Dim offset As Integer = options.Length * 5 + 1
-        For token As Integer = 0 To options.Length - 1
-            Dim length As Integer = options(token).Length
-            reply.Write({CByte(If(token = 3, 4, token)), CByte(offset >> 8), CByte(offset And &HFF), CByte(length >> 8), CByte(length And &HFF)}, 0, 5)
+        For i As Integer = 0 To options.Length - 1
+            Dim length As Integer = options(i).Length
+            reply.Write({tokens(i), CByte(offset >> 8), CByte(offset And &HFF), CByte(length >> 8), CByte(length And &HFF)}, 0, 5)
             offset += length
         Next
         reply.WriteByte(&HFF)
