@@ -79,10 +79,11 @@ Namespace CrystalReports.Engine
         ''' <summary>The rows of the table that the Details' fields name, ordered by the group fields.</summary>
         Private Function DetailRows(ByVal details As List(Of Section), ByVal groupFields As List(Of String)) As IEnumerable(Of DataRow)
             Dim field As String = details.SelectMany(Function(s) s.Items).FirstOrDefault(AddressOf IsField)
-            If Me.dataSource Is Nothing OrElse field Is Nothing OrElse Not Me.dataSource.Tables.Contains(FieldParts(field)(0)) Then
+            Dim tableName As String = If(field Is Nothing, Nothing, FieldParts(field)(0))
+            If Me.dataSource Is Nothing OrElse tableName Is Nothing OrElse Not Me.dataSource.Tables.Contains(tableName) Then
                 Return New DataRow() {}
             End If
-            Dim rows As IEnumerable(Of DataRow) = Me.dataSource.Tables(FieldParts(field)(0)).Select()
+            Dim rows As IEnumerable(Of DataRow) = Me.dataSource.Tables(tableName).Select()
             Dim ordered As IOrderedEnumerable(Of DataRow) = Nothing
             For Each groupField As String In groupFields
                 Dim key As Func(Of DataRow, Object) = Function(row) FieldValue(groupField, row)
