@@ -446,9 +446,11 @@ Public Class NoveltyDataSet
             MyBase.Columns.Add(Me.columnDepartmentName)
             ' The last argument, True, makes ID the primary key, which Rows.Find requires.
             Me.Constraints.Add(New UniqueConstraint("Constraint1", New DataColumn() {Me.columnID}, true))
-            ' The default seed is 0 and the step 1, so rows added in turn get IDs 0, 1, 2 and so
-            ' on.
+            ' New rows take IDs -1, -2, -3 and so on, which no ID the database gives can meet, so
+            ' saving rows never clashes with rows not yet saved.
             Me.columnID.AutoIncrement = true
+            Me.columnID.AutoIncrementSeed = -1
+            Me.columnID.AutoIncrementStep = -1
             Me.columnID.AllowDBNull = false
             ' Once a row is in the table, assigning to its ID throws. The ID property setter is
             ' usable only on a detached row.
@@ -713,10 +715,12 @@ Public Class NoveltyDataSet
             MyBase.Columns.Add(Me.columnDepartmentID)
             Me.columnSalary = New DataColumn("Salary", GetType(System.Decimal), Nothing, System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnSalary)
-            ' ID is the primary key here as in the department table, starting at 0 and rising by
+            ' ID is the primary key here as in the department table, starting at -1 and falling by
             ' 1.
             Me.Constraints.Add(New UniqueConstraint("Constraint1", New DataColumn() {Me.columnID}, true))
             Me.columnID.AutoIncrement = true
+            Me.columnID.AutoIncrementSeed = -1
+            Me.columnID.AutoIncrementStep = -1
             Me.columnID.AllowDBNull = false
             Me.columnID.ReadOnly = true
             Me.columnID.Unique = true

@@ -56,7 +56,8 @@ Public Class Server
     ''' </summary>
     Friend Function Execute(ByVal sql As String, ByVal parameters As Dictionary(Of String, Object)) As List(Of StatementResult)
         sql = Regex.Replace(sql, "SCOPE_IDENTITY\s*\(\s*\)", "last_insert_rowid()", RegexOptions.IgnoreCase)
-        sql = Regex.Replace(sql, "\bint\s+IDENTITY\s*\(\s*1\s*,\s*1\s*\)", "INTEGER", RegexOptions.IgnoreCase)
+        ' AUTOINCREMENT, as IDENTITY, never gives an ID again once its row is deleted.
+        sql = Regex.Replace(sql, "\bint\s+IDENTITY\s*\(\s*1\s*,\s*1\s*\)([^,]*\bPRIMARY\s+KEY)", "INTEGER$1 AUTOINCREMENT", RegexOptions.IgnoreCase)
         Dim results As New List(Of StatementResult)
         SyncLock Me.database
             For Each statement As String In SplitStatements(sql)

@@ -71,14 +71,20 @@ Public Class DatabaseTests
         Dim adapter As New tblEmployeeTableAdapter()
         Dim data As New NoveltyDataSet()
         adapter.Fill(data.tblEmployee)
-        Dim added As NoveltyDataSet.tblEmployeeRow = data.tblEmployee.NewtblEmployeeRow()
-        added.FirstName = "Dee"
-        added.LastName = "Fox"
-        added.Salary = 40000D
-        data.tblEmployee.AddtblEmployeeRow(added)
-        Assert.Equal(1, adapter.Update(data))
-        Assert.Equal(added.ID, Employee(adapter.GetData(), "Dee").ID)
-        Assert.Equal(DataRowState.Unchanged, added.RowState)
+        ' The database's next ID has moved past the table's rows; the added rows take its IDs without a clash.
+        Assert.Equal(1, adapter.Insert("Eve", "Hart", Nothing, Nothing))
+        For Each name As String In {"Dee", "Fay"}
+            Dim added As NoveltyDataSet.tblEmployeeRow = data.tblEmployee.NewtblEmployeeRow()
+            added.FirstName = name
+            added.LastName = "Fox"
+            data.tblEmployee.AddtblEmployeeRow(added)
+        Next
+        Assert.Equal(2, adapter.Update(data))
+        Dim inserted As NoveltyDataSet.tblEmployeeDataTable = adapter.GetData()
+        For Each name As String In {"Dee", "Fay"}
+            Assert.Equal(Employee(inserted, name).ID, Employee(data.tblEmployee, name).ID)
+            Assert.Equal(DataRowState.Unchanged, Employee(data.tblEmployee, name).RowState)
+        Next
 
         Dim bob As NoveltyDataSet.tblEmployeeRow = Employee(data.tblEmployee, "Bob")
         bob.Salary = 65000D
@@ -88,7 +94,7 @@ Public Class DatabaseTests
 
         Dim saved As NoveltyDataSet.tblEmployeeDataTable = adapter.GetData()
         Assert.Equal(65000D, Employee(saved, "Bob").Salary)
-        Assert.Equal({"Ann", "Bob", "Dee"}, FirstNames(saved))
+        Assert.Equal({"Ann", "Bob", "Dee", "Eve", "Fay"}, FirstNames(saved))
     End Sub
 
     <Fact>
@@ -112,7 +118,10 @@ Public Class DatabaseTests
         Assert.Equal(1, adapter.Update("Eve", "Hart", Nothing, 30000D, eve.ID, "Eve", "Hart", Nothing, Nothing, eve.ID))
         Assert.Equal(0, adapter.Delete(eve.ID, "Eve", "Hart", Nothing, Nothing))
         Assert.Equal(1, adapter.Delete(eve.ID, "Eve", "Hart", Nothing, 30000D))
-        Assert.Equal({"Ann", "Bob", "Cy"}, FirstNames(adapter.GetData()))
+        ' The deleted row's ID is not given again.
+        Assert.Equal(1, adapter.Insert("Fay", "Hart", Nothing, Nothing))
+        Assert.True(Employee(adapter.GetData(), "Fay").ID > eve.ID)
+        Assert.Equal({"Ann", "Bob", "Cy", "Fay"}, FirstNames(adapter.GetData()))
 
         Assert.Throws(Of ArgumentNullException)(Function() adapter.Insert(Nothing, "Hart", 1, 1D))
         Assert.Throws(Of ArgumentNullException)(Function() adapter.Update("Eve", "Hart", 1, 1D, 1, "Eve", Nothing, 1, 1D, 1))
