@@ -664,10 +664,10 @@ Public Class NoveltyDataSet
         <System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Overloads Function AddtblEmployeeRow(ByVal FirstName As String, ByVal LastName As String, ByVal parenttblDepartmentRowByFK_tblEmployee_tblDepartment As tblDepartmentRow, ByVal Salary As Decimal) As tblEmployeeRow
             Dim rowtblEmployeeRow As tblEmployeeRow = CType(Me.NewRow,tblEmployeeRow)
-            ' The parent's first column, ID, is copied into DepartmentID. The parent must not be
-            ' Nothing, since indexing it would throw. The row is not linked by reference; only the
-            ' ID value is stored.
-            rowtblEmployeeRow.ItemArray = New Object() {Nothing, FirstName, LastName, parenttblDepartmentRowByFK_tblEmployee_tblDepartment(0), Salary}
+            ' The parent's first column, ID, is copied into DepartmentID; with no parent,
+            ' DepartmentID stays DBNull. The row is not linked by reference; only the ID value is
+            ' stored.
+            rowtblEmployeeRow.ItemArray = New Object() {Nothing, FirstName, LastName, If(parenttblDepartmentRowByFK_tblEmployee_tblDepartment Is Nothing, Nothing, parenttblDepartmentRowByFK_tblEmployee_tblDepartment(0)), Salary}
             Me.Rows.Add(rowtblEmployeeRow)
             Return rowtblEmployeeRow
         End Function

@@ -579,7 +579,7 @@ Public Class NoveltyDataSet
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Overloads Function AddtblEmployeeRow(ByVal FirstName As String, ByVal LastName As String, ByVal parenttblDepartmentRowByFK_tblEmployee_tblDepartment As tblDepartmentRow, ByVal Salary As Decimal) As tblEmployeeRow
             Dim rowtblEmployeeRow As tblEmployeeRow = CType(Me.NewRow,tblEmployeeRow)
-            Dim columnValuesArray() As Object = New Object() {Nothing, FirstName, LastName, parenttblDepartmentRowByFK_tblEmployee_tblDepartment(0), Salary}
+            Dim columnValuesArray() As Object = New Object() {Nothing, FirstName, LastName, If(parenttblDepartmentRowByFK_tblEmployee_tblDepartment Is Nothing, Nothing, parenttblDepartmentRowByFK_tblEmployee_tblDepartment(0)), Salary}
             rowtblEmployeeRow.ItemArray = columnValuesArray
             Me.Rows.Add(rowtblEmployeeRow)
             Return rowtblEmployeeRow

@@ -68,6 +68,8 @@ Public Class DataSetTests
         bob.SetDepartmentIDNull()
         Assert.True(bob.IsDepartmentIDNull())
         Assert.Throws(Of StrongTypingException)(Function() bob.DepartmentID)
+        ' An employee added without a department has none.
+        Assert.True(data.tblEmployee.AddtblEmployeeRow("Cy", "Adams", Nothing, 1D).IsDepartmentIDNull())
     End Sub
 
     <Fact>
