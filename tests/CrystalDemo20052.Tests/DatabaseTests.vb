@@ -120,8 +120,9 @@ Public Class DatabaseTests
         Assert.Equal(1, adapter.Delete(eve.ID, "Eve", "Hart", Nothing, 30000D))
         ' The deleted row's ID is not given again.
         Assert.Equal(1, adapter.Insert("Fay", "Hart", Nothing, Nothing))
-        Assert.True(Employee(adapter.GetData(), "Fay").ID > eve.ID)
-        Assert.Equal({"Ann", "Bob", "Cy", "Fay"}, FirstNames(adapter.GetData()))
+        Dim saved As NoveltyDataSet.tblEmployeeDataTable = adapter.GetData()
+        Assert.True(Employee(saved, "Fay").ID > eve.ID)
+        Assert.Equal({"Ann", "Bob", "Cy", "Fay"}, FirstNames(saved))
 
         Assert.Throws(Of ArgumentNullException)(Function() adapter.Insert(Nothing, "Hart", 1, 1D))
         Assert.Throws(Of ArgumentNullException)(Function() adapter.Update("Eve", "Hart", 1, 1D, 1, "Eve", Nothing, 1, 1D, 1))
